@@ -45,10 +45,11 @@ Public Class dlgProfileManager
 
     Private Sub dlgProfileManager_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Try
-            ' Only a close with CloseReason.None, as when the OK button sets DialogResult, reaches
-            ' the comparisons below. Cancel sets DialogResult to No and skips them, and because it
-            ' does not cause validation it works even while a price box is invalid.
-            If Windows.Forms.DialogResult.No = DialogResult OrElse e.CloseReason <> CloseReason.None Then Exit Sub
+            ' Only a close by the OK button, which sets DialogResult to OK, reaches the comparisons
+            ' below, whatever CloseReason the runtime gives. Cancel sets DialogResult to No and the
+            ' close box to Cancel, so both skip them; Cancel does not cause validation, so it works
+            ' even while a price box is invalid.
+            If DialogResult <> Windows.Forms.DialogResult.OK Then Exit Sub
 
             ' instance property
             If Me.m_CustomProperties.Instance <> Me.nudInstance.Value Then
@@ -213,6 +214,7 @@ Public Class dlgProfileManager
             If m_CustomProperties Is Nothing Then
                 frmMain.ProcessMessage("There are no properties.", eLogLevel.vbLogError, eMessageAccessibilityLevel.vbShowMessageBox, 100)
                 Me.Close()
+                Exit Sub
             End If
 
             With Me.nudInstance

@@ -131,4 +131,70 @@ Public Class ProfileManagerTests
         Assert.Equal("ESZ6", profile.AlgoOrderProperty(0).DefValue)
         Assert.Equal(0, modAlgorithmicOrderHelper.GetAoModeSetting())
     End Sub
+    <Fact>
+    Public Sub Job2_OkWritesChangesBackAndNoChangeGivesIgnore()
+        Dim profile = NewProfile()
+        Dim dialog As dlgProfileManager = Nothing
+        Dim result = Open(profile, Sub(d)
+                                       Ctl(d, "nudInstance").Value = 7
+                                       Ctl(d, "txtSymbol").Text = " nqh6 "
+                                       Ctl(d, "cmbSide").SelectedItem = "Sell"
+                                       Ctl(d, "cmbType").SelectedItem = "Stop"
+                                       Ctl(d, "nudLimitPrice").Value = -3
+                                       Ctl(d, "cbTicks_StopPrice").Checked = True
+                                       Ctl(d, "nudStopPrice").Value = 8
+                                       Ctl(d, "cbGoToMarketOnReject").Checked = True
+                                       Ctl(d, "cbProcessOverFills").Checked = True
+                                       Ctl(d, "btnOK").PerformClick()
+                                   End Sub, dialog)
+        Assert.Equal(DialogResult.Yes, result)
+        Assert.True(dialog.HasChanges)
+        Assert.Equal(7, profile.Instance)
+        Dim fields As New List(Of String)
+        For i As Integer = 0 To 10
+            fields.Add(profile.AlgoOrderProperty(i).DefValue & "|" & profile.AlgoOrderProperty(i).Unit)
+        Next
+        ' The quantity box is disabled in the first mode, so the quantity stays.
+        Assert.Equal({"NQH6|", "3|", "Buy;Sell|Sell", "Limit;Stop;Market|Stop", "-3|", "True|", "8|", "True|",
+                      "True|", "True|", "True|"}, fields)
+
+        result = Open(profile, Sub(d) Ctl(d, "btnOK").PerformClick(), dialog)
+        Assert.Equal(DialogResult.Ignore, result)
+        Assert.False(dialog.HasChanges)
+    End Sub
+
+    <Fact>
+    Public Sub Job3_ModeIsKeptInTheSettingAcrossOpens()
+        Dim profile = NewProfile()
+        Open(profile, Sub(d)
+                          Ctl(d, "cmbOPOType").SelectedIndex = 1
+                          Ctl(d, "nudQuantity").Value = 9
+                          Ctl(d, "btnOK").PerformClick()
+                      End Sub)
+        Assert.Equal(1, modAlgorithmicOrderHelper.GetAoModeSetting())
+        Assert.Equal("9", profile.AlgoOrderProperty(1).DefValue)
+
+        Dim shown As String = Nothing
+        Open(profile, Sub(d)
+                          shown = Ctl(d, "cmbOPOType").Text
+                          Ctl(d, "btnCancel").PerformClick()
+                      End Sub)
+        Assert.Equal("Fixed Quantity", shown)
+    End Sub
+
+    <Fact>
+    Public Sub Job7_NoProfileReportsOneMessageAndCloses()
+        Dim output As New IO.StringWriter()
+        Dim console As IO.TextWriter = System.Console.Out
+        Dim dialog As New dlgProfileManager()
+        System.Console.SetOut(output)
+        Try
+            dialog.AOShortName = "OPO"
+            dialog.CustomProperties = Nothing
+        Finally
+            System.Console.SetOut(console)
+        End Try
+        Assert.Equal("vbLogError: There are no properties." & Environment.NewLine, output.ToString())
+        Assert.True(dialog.IsDisposed)
+    End Sub
 End Class
