@@ -86,8 +86,7 @@ Public Class ProfileManagerTests
         Dim accepted As New List(Of Boolean)
         Dim visible As New List(Of Boolean)
         Dim result = Open(profile, Sub(d)
-                                       Dim ticks = Ctl(d, "cbTicks_LimitPrice")
-                                       ticks.Checked = False
+                                       Ctl(d, "cbTicks_LimitPrice").Checked = False
                                        visible.Add(Ctl(d, "tbLimitPrice").Visible)
                                        visible.Add(Ctl(d, "nudLimitPrice").Visible)
                                        Dim box = Ctl(d, "tbStopPrice")
@@ -131,6 +130,7 @@ Public Class ProfileManagerTests
         Assert.Equal("ESZ6", profile.AlgoOrderProperty(0).DefValue)
         Assert.Equal(0, modAlgorithmicOrderHelper.GetAoModeSetting())
     End Sub
+
     <Fact>
     Public Sub Job2_OkWritesChangesBackAndNoChangeGivesIgnore()
         Dim profile = NewProfile()
