@@ -220,7 +220,8 @@ Public Class dlgProfileManager
             With Me.nudInstance
                 ' disable changing trhe instance when the app's name + instance is greater than 4 symbols length
                 .Enabled = Me.m_AOShortName.Length + CStr(Me.m_CustomProperties.Instance).Length <= 4
-                .Maximum = CDec(Math.Pow(10.0, 4 - Me.m_AOShortName.Length) - 1)
+                ' A longer instance, which can't be changed, stays within the range so it is shown and kept.
+                .Maximum = CDec(Math.Max(Math.Pow(10.0, 4 - Me.m_AOShortName.Length) - 1, Me.m_CustomProperties.Instance))
                 .Value = CInt(Me.m_CustomProperties.Instance)
             End With
 

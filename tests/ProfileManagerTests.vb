@@ -53,13 +53,16 @@ Public Class ProfileManagerTests
         Assert.Equal(New Object() {"ESZ6", "Fill Quantity", "Buy", "Limit", "4125.25", 2, True, 2D, 9D, 5D,
                                    True, False, True, False, False, True, False}, seen.ToArray())
 
-        ' "OPO" and "12" are five symbols: the instance can't be changed.
-        Dim enabled As Boolean = True
-        Open(NewProfile(12), Sub(d)
-                                 enabled = Ctl(d, "nudInstance").Enabled
-                                 Ctl(d, "btnCancel").PerformClick()
-                             End Sub)
-        Assert.False(enabled)
+        ' "OPO" and "12" are five symbols: the instance can't be changed, but it is shown and kept.
+        Dim profile = NewProfile(12)
+        Dim shown As Object() = Nothing
+        Dim result = Open(profile, Sub(d)
+                                       shown = {Ctl(d, "nudInstance").Enabled, Ctl(d, "nudInstance").Value, Ctl(d, "txtSymbol").Text}
+                                       Ctl(d, "btnOK").PerformClick()
+                                   End Sub)
+        Assert.Equal(New Object() {False, 12D, "ESZ6"}, shown)
+        Assert.Equal(DialogResult.Ignore, result)
+        Assert.Equal(12, profile.Instance)
     End Sub
 
     <Fact>
