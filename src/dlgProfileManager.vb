@@ -59,8 +59,7 @@ Public Class dlgProfileManager
 
             ' The mode is an application setting, not a profile field; it is written at once but
             ' still counts as a change.
-            Dim AoMode = modAlgorithmicOrderHelper.GetAoModeSetting()
-            If Me.cmbOPOType.SelectedIndex <> AoMode Then
+            If Me.cmbOPOType.SelectedIndex <> modAlgorithmicOrderHelper.GetAoModeSetting() Then
                 modAlgorithmicOrderHelper.UpdateAppSettings("AOMode", Me.cmbOPOType.SelectedIndex)
                 m_HasChanges = True
             End If
@@ -267,8 +266,8 @@ Public Class dlgProfileManager
 
             ' Narrower than the designer range; a stored tick offset outside plus or minus 9999
             ' makes the Value assignment throw, and the catch then skips every later field.
-            nudLimitPrice.Maximum = CDec(9999)
-            nudLimitPrice.Minimum = CDec(-9999)
+            nudLimitPrice.Maximum = 9999
+            nudLimitPrice.Minimum = -9999
             updateLimitPriceControlsVisibility()
             tbLimitPrice.Regex = New Regex(PRICE_PATTERN)
             If cbTicks_LimitPrice.Checked Then
@@ -288,8 +287,8 @@ Public Class dlgProfileManager
             ' stop price property
             temp = Me.m_CustomProperties.AlgoOrderProperty(6)
             RealPrice = New AlgorithmicOrderPrice(temp.DefValue, cbTicks_StopPrice.Checked)
-            nudStopPrice.Maximum = CDec(9999)
-            nudStopPrice.Minimum = CDec(-9999)
+            nudStopPrice.Maximum = 9999
+            nudStopPrice.Minimum = -9999
             updateStopPriceControlsVisibility()
             tbStopPrice.Regex = New Regex(PRICE_PATTERN)
             If cbTicks_StopPrice.Checked Then
