@@ -217,7 +217,7 @@ Public Class dlgProfileManager
             End If
 
             With Me.nudInstance
-                ' disable changing trhe instance when the app's name + instance is greater than 4 symbols length
+                ' disable changing the instance when the app's name + instance is greater than 4 symbols length
                 .Enabled = Me.m_AOShortName.Length + CStr(Me.m_CustomProperties.Instance).Length <= 4
                 ' A longer instance, which can't be changed, stays within the range so it is shown and kept.
                 .Maximum = CDec(Math.Max(Math.Pow(10.0, 4 - Me.m_AOShortName.Length) - 1, Me.m_CustomProperties.Instance))
